@@ -1,0 +1,217 @@
+namespace CameraManagerNet
+{
+    using System;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.ExceptionServices;
+    using System.Runtime.InteropServices;
+
+    /// <summary>
+    /// Bridges native camera-manager notifications to managed events. The GCHandles keep the
+    /// callback delegates from being collected while native code holds them.
+    /// </summary>
+    public class CameraManagerListenerM : IDisposable
+    {
+        internal unsafe ManagerListener* m_Listener;
+        private CameraManagerListenerM.CameraConnected m_NativeCameraConnected;
+        private CameraManagerListenerM.CameraRemoved m_NativeCameraRemoved;
+        private CameraManagerListenerM.CameraInitialized m_NativeCameraInitialized;
+        public CameraManagerListenerM.EventSource events;
+        private GCHandle gch_Connected;
+        private GCHandle gch_Removed;
+        private GCHandle gch_Initialized;
+
+        /// <summary>
+        /// Each handle is checked with IsAllocated first, because freeing an unallocated GCHandle
+        /// throws. This makes repeated disposal harmless.
+        /// </summary>
+        private void FreeGCHandles()
+        {
+            if (this.gch_Connected.IsAllocated)
+            {
+                this.gch_Connected.Free();
+            }
+            if (this.gch_Removed.IsAllocated)
+            {
+                this.gch_Removed.Free();
+            }
+            if (this.gch_Initialized.IsAllocated)
+            {
+                this.gch_Initialized.Free();
+            }
+        }
+
+        private void FreeResourceHandle()
+        {
+            if (this.gch_Connected.IsAllocated)
+            {
+                this.gch_Connected.Free();
+            }
+            if (this.gch_Removed.IsAllocated)
+            {
+                this.gch_Removed.Free();
+            }
+            if (this.gch_Initialized.IsAllocated)
+            {
+                this.gch_Initialized.Free();
+            }
+        }
+
+        /// <summary>
+        /// The event is raised before the log line, so an exception in a subscriber skips the log.
+        /// </summary>
+        private void cameraConnected()
+        {
+            this.events.raise_connected();
+            Console.WriteLine("camera connected");
+        }
+
+        private void cameraRemoved()
+        {
+            this.events.raise_removed();
+            Console.WriteLine("camera removed");
+        }
+
+        private void cameraInitialized()
+        {
+            this.events.raise_initialized();
+            Console.WriteLine("camera initialized");
+        }
+
+        /// <summary>
+        /// Either path only releases the callback handles. After this, native code must not call
+        /// back into this object.
+        /// </summary>
+        [HandleProcessCorruptedStateExceptions]
+        protected virtual void Dispose(bool A_0)
+        {
+            if (A_0)
+            {
+                this.FreeResourceHandle();
+            }
+            else
+            {
+                this.FreeGCHandles();
+            }
+        }
+
+        public void Dispose()
+        {
+            this.Dispose(true);
+            GC.SuppressFinalize(this);
+        }
+
+        public delegate void CameraConnected();
+
+        public interface CameraEvents
+        {
+            event CameraManagerListenerM.CameraConnected Connected;
+
+            event CameraManagerListenerM.CameraRemoved Removed;
+
+            event CameraManagerListenerM.CameraInitialized Initialized;
+        }
+
+        public delegate void CameraInitialized();
+
+        public delegate void CameraRemoved();
+
+        /// <summary>
+        /// The add and remove accessors are synchronized on the instance. Each raise copies the
+        /// delegate to a local first, so a concurrent unsubscribe cannot null it between the check
+        /// and the call.
+        /// </summary>
+        public class EventSource : CameraEvents
+        {
+            private CameraConnected ConnectedDelegate;
+            private CameraRemoved RemovedDelegate;
+            private CameraInitialized InitializedDelegate;
+
+            public virtual event CameraConnected Connected
+            {
+                [MethodImpl(MethodImplOptions.Synchronized)]
+                add
+                {
+                    this.ConnectedDelegate = (CameraConnected)Delegate.Combine(this.ConnectedDelegate, value);
+                }
+                [MethodImpl(MethodImplOptions.Synchronized)]
+                remove
+                {
+                    this.ConnectedDelegate = (CameraConnected)Delegate.Remove(this.ConnectedDelegate, value);
+                }
+            }
+
+            [SpecialName]
+            protected virtual void raise_Connected()
+            {
+                CameraConnected t = this.ConnectedDelegate;
+                if (t != null)
+                {
+                    t();
+                }
+            }
+
+            public virtual event CameraRemoved Removed
+            {
+                [MethodImpl(MethodImplOptions.Synchronized)]
+                add
+                {
+                    this.RemovedDelegate = (CameraRemoved)Delegate.Combine(this.RemovedDelegate, value);
+                }
+                [MethodImpl(MethodImplOptions.Synchronized)]
+                remove
+                {
+                    this.RemovedDelegate = (CameraRemoved)Delegate.Remove(this.RemovedDelegate, value);
+                }
+            }
+
+            [SpecialName]
+            protected virtual void raise_Removed()
+            {
+                CameraRemoved t = this.RemovedDelegate;
+                if (t != null)
+                {
+                    t();
+                }
+            }
+
+            public virtual event CameraInitialized Initialized
+            {
+                [MethodImpl(MethodImplOptions.Synchronized)]
+                add
+                {
+                    this.InitializedDelegate = (CameraInitialized)Delegate.Combine(this.InitializedDelegate, value);
+                }
+                [MethodImpl(MethodImplOptions.Synchronized)]
+                remove
+                {
+                    this.InitializedDelegate = (CameraInitialized)Delegate.Remove(this.InitializedDelegate, value);
+                }
+            }
+
+            [SpecialName]
+            protected virtual void raise_Initialized()
+            {
+                CameraInitialized t = this.InitializedDelegate;
+                if (t != null)
+                {
+                    t();
+                }
+            }
+
+            internal virtual void raise_connected()
+            {
+                this.raise_Connected();
+            }
+
+            internal virtual void raise_removed()
+            {
+                this.raise_Removed();
+            }
+
+            internal virtual void raise_initialized()
+            {
+                this.raise_Initialized();
+            }
+        }
+    }
+}

@@ -1,0 +1,87 @@
+namespace CameraManagerNet
+{
+    using System;
+    using System.Runtime.ExceptionServices;
+    using System.Runtime.InteropServices;
+
+    public class VectorProcessingSettingsM : IDisposable
+    {
+        internal unsafe CameraLibrary.cVectorProcessingSettings* m_VectorProcessingSettings;
+
+        internal unsafe VectorProcessingSettingsM(CameraLibrary.cVectorProcessingSettings* A_0)
+        {
+            this.m_VectorProcessingSettings = null;
+            this.m_VectorProcessingSettings = A_0;
+        }
+
+        /// <summary>
+        /// This leaves the pointer null, so every property access on such an instance dereferences
+        /// null.
+        /// </summary>
+        public unsafe VectorProcessingSettingsM()
+        {
+            this.m_VectorProcessingSettings = null;
+        }
+
+        private void FreeResourceHandle()
+        {
+        }
+
+        public unsafe int Arrangement
+        {
+            get
+            {
+                // Slot 72 of the floats is byte offset 288, where an int is stored.
+                return *(int*)((float*)this.m_VectorProcessingSettings + 72);
+            }
+            set
+            {
+                *(int*)((float*)this.m_VectorProcessingSettings + 72) = value;
+            }
+        }
+
+        public unsafe bool ShowPivotPoint
+        {
+            [return: MarshalAs(UnmanagedType.U1)]
+            get
+            {
+                // ShowPivotPoint is one byte at offset 3. ShowProcessed is one byte at offset 1.
+                return *((byte*)this.m_VectorProcessingSettings + 3) != 0;
+            }
+            [param: MarshalAs(UnmanagedType.U1)]
+            set
+            {
+                *(bool*)((byte*)this.m_VectorProcessingSettings + 3) = value;
+            }
+        }
+
+        public unsafe bool ShowProcessed
+        {
+            [return: MarshalAs(UnmanagedType.U1)]
+            get
+            {
+                return *((byte*)this.m_VectorProcessingSettings + 1) != 0;
+            }
+            [param: MarshalAs(UnmanagedType.U1)]
+            set
+            {
+                *(bool*)((byte*)this.m_VectorProcessingSettings + 1) = value;
+            }
+        }
+
+        private void FreeGCHandles()
+        {
+        }
+
+        [HandleProcessCorruptedStateExceptions]
+        protected virtual void Dispose(bool A_0)
+        {
+        }
+
+        public void Dispose()
+        {
+            this.Dispose(true);
+            GC.SuppressFinalize(this);
+        }
+    }
+}
