@@ -11,6 +11,51 @@ Partial Public Class frmMain
     ''' extra channels, centres every enabled channel and starts tmrPuppet. Disconnecting reverses
     ''' these steps.
     ''' </summary>
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles Me.Load
+        fillPorts()
+
+        cmbBaudRate.SelectedIndex = 0
+        cmbFilterHT.SelectedIndex = 0
+        cmbFilterJS.SelectedIndex = 0
+        cmbRatio.SelectedIndex = 0
+
+        bolFirst = True
+        cmbCard.SelectedIndex = 0
+        LoadSettingsINI()
+        bolFirst = False
+    End Sub
+
+    Private Sub frmMain_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        SaveSettingsINI()
+
+        tmrPuppet.Stop()
+        servoController.closePort()
+    End Sub
+
+    ''' <summary>
+    ''' The serial ports, then the ENTTEC interfaces when one is attached.
+    ''' </summary>
+    Private Sub fillPorts()
+        cmbCOMPort.Items.Clear()
+        cmbCOMPort.Items.AddRange(servoController.getPorts)
+        Try
+            If servoController.getENTTECs Then
+                cmbCOMPort.Items.Add("ENTTEC_Open")
+                cmbCOMPort.Items.Add("ENTTEC_Pro")
+            End If
+        Catch
+            'do nothing
+        End Try
+
+        If cmbCOMPort.Items.Count > 0 Then
+            cmbCOMPort.SelectedIndex = 0
+        End If
+    End Sub
+
+    Private Sub btnPuppetOptions_Click(sender As Object, e As EventArgs) Handles btnPuppetOptions.Click
+        dlgPuppetOptions.ShowDialog()
+    End Sub
+
     Private Sub btnConnect_Click(sender As Object, e As EventArgs)
 
         Dim bytSend() As Byte = {}

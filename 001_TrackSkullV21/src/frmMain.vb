@@ -70,4 +70,45 @@ Partial Public Class frmMain
     Private servoController As New clsServoControl
     Private trackIR As New clsTrackIR
 
+    ''' <summary>
+    ''' One row a frame of the record loop: yaw, pitch, roll, the three axes and the three buttons.
+    ''' The loop stores row 20001 before it stops, and replay reads the row at intReadingsTotal.
+    ''' </summary>
+    Private dblReadings(20002, 8) As Double
+    Private intReadings As Integer
+    Private intReadingsTotal As Integer
+    Private bolRecord As Boolean
+    Private bolRePlay As Boolean
+    Private timeTotal As New Stopwatch
+    Private dblWaitMS As Double = 1000 / 30
+    Private dblFPS As Double = 30
+    Private intFPSCount As Integer
+    Private frameCountTMR As Integer
+    Private frameCountAvgTMR As Integer
+    Private audioLoaded As Boolean
+    Private timeSetting As Boolean
+
+    ''' <summary>
+    ''' The head's yaw, pitch and roll, and the three axes, each from -1 to 1.
+    ''' </summary>
+    Private valueX_Yaw As Double
+    Private valueY_Pitch As Double
+    Private valueZ_Roll As Double
+    Private dblAxis(2) As Double
+    Private bolBtns(2) As Boolean
+    Private bolJoystickConnected As Boolean
+    Private bolUseJoystick As Boolean
+    Private intIRVecCount As Integer
+    Private intSmooth As Integer = 1
+    Private iRatio As Integer = 1
+    Private iFilterHT As Integer
+    Private iFilterJS As Integer
+    Private intPingCount As Integer
+
+    ''' <summary>
+    ''' True while settings load, so that cmbCard_SelectedIndexChanged does not offer to reset them.
+    ''' </summary>
+    Private bolFirst As Boolean
+    Private udpClient As New System.Net.Sockets.UdpClient
+
 End Class

@@ -239,9 +239,8 @@ Partial Public Class frmReg
         Dim key3 As Microsoft.Win32.RegistryKey
         key3 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\\" & RegSubKeyName)
         Dim UserSettings As String = (key3.GetValue("UserSettings", "")).ToString()                    'Trial start day
-        ' Registry value names are case-insensitive, so this reads the "OperatingSystem" value
-        ' written by CreateRegKeys.
-        Dim OperatingSystem As String = (key3.GetValue("operatingsystem", "")).ToString()              'Trial start month
+        ' Read under the exact name CreateRegKeys writes: value names are case-sensitive under Mono.
+        Dim OperatingSystem As String = (key3.GetValue("OperatingSystem", "")).ToString()              'Trial start month
         Dim GUID As String = (key3.GetValue("GUID", "")).ToString()                  'Trial start year
         Dim REGISTRATIONNAME As String = (key3.GetValue("USERID", "")).ToString()    'Registration Name
         Dim REGCODE As String = (key3.GetValue("LOCALPATH", "")).ToString()    'Registration Code

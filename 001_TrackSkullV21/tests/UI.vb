@@ -1,0 +1,34 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs a user's action while a timer answers the modal windows it opens: each message box is
+''' recorded as "caption: text" and answered with answer; any other modal form is handed to onForm.
+''' </summary>
+Public Module UI
+    Public Function Run(action As Action, Optional answer As DialogResult = DialogResult.OK, Optional onForm As Action(Of Form) = Nothing) As List(Of String)
+        Dim messages As New List(Of String)
+        Dim seen As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       If seen.Add(f) Then
+                                           messages.Add(f.Text & ": " & f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                           f.DialogResult = answer
+                                       End If
+                                   ElseIf f.Modal AndAlso onForm IsNot Nothing AndAlso seen.Add(f) Then
+                                       onForm(f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+        Return messages
+    End Function
+End Module
