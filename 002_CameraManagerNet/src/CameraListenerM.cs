@@ -134,7 +134,7 @@ namespace CameraManagerNet {
         }
 
         /// <summary>
-        /// Throws NullReferenceException if events was never assigned.
+        /// Throws NullReferenceException if events has been set to null.
         /// </summary>
         private void frameAvailable(){
             events.raise_available();
@@ -156,6 +156,23 @@ namespace CameraManagerNet {
             private GCHandle gch_Available;
             private GCHandle gch_Overflow;
             private GCHandle gch_Pressed;
+
+        /// <summary>
+        /// Points the native bridge at the callback delegates, which the GCHandles keep alive.
+        /// </summary>
+        public CameraListenerM(){
+            events = new FrameEventSource();
+            m_NativeFrameAvailable = new FrameAvailable(frameAvailable);
+            m_NativeFrameOverflow = new FrameOverflow(frameOverflow);
+            m_NativeButtonPressed = new ButtonPressed(buttonPressed);
+            gch_Available = GCHandle.Alloc(m_NativeFrameAvailable);
+            gch_Overflow = GCHandle.Alloc(m_NativeFrameOverflow);
+            gch_Pressed = GCHandle.Alloc(m_NativeButtonPressed);
+            m_Listener = (CameraListener*)Marshal.AllocHGlobal(sizeof(CameraListener));
+            m_Listener->Base.FrameAvailable = Marshal.GetFunctionPointerForDelegate(m_NativeFrameAvailable);
+            m_Listener->Base.FrameOverflow = Marshal.GetFunctionPointerForDelegate(m_NativeFrameOverflow);
+            m_Listener->Base.ButtonPressed = Marshal.GetFunctionPointerForDelegate(m_NativeButtonPressed);
+        }
 
     /// <summary>
     /// Both paths free the same handles. No finalizer is declared, so only Dispose() reaches this.

@@ -21,6 +21,24 @@ namespace CameraManagerNet
         private GCHandle gch_Initialized;
 
         /// <summary>
+        /// Points the native bridge at the callback delegates, which the GCHandles keep alive.
+        /// </summary>
+        public unsafe CameraManagerListenerM()
+        {
+            this.events = new EventSource();
+            this.m_NativeCameraConnected = new CameraConnected(this.cameraConnected);
+            this.m_NativeCameraRemoved = new CameraRemoved(this.cameraRemoved);
+            this.m_NativeCameraInitialized = new CameraInitialized(this.cameraInitialized);
+            this.gch_Connected = GCHandle.Alloc(this.m_NativeCameraConnected);
+            this.gch_Removed = GCHandle.Alloc(this.m_NativeCameraRemoved);
+            this.gch_Initialized = GCHandle.Alloc(this.m_NativeCameraInitialized);
+            this.m_Listener = (ManagerListener*)Marshal.AllocHGlobal(sizeof(ManagerListener));
+            this.m_Listener->Base.CameraConnected = Marshal.GetFunctionPointerForDelegate(this.m_NativeCameraConnected);
+            this.m_Listener->Base.CameraRemoved = Marshal.GetFunctionPointerForDelegate(this.m_NativeCameraRemoved);
+            this.m_Listener->Base.CameraInitialized = Marshal.GetFunctionPointerForDelegate(this.m_NativeCameraInitialized);
+        }
+
+        /// <summary>
         /// Each handle is checked with IsAllocated first, because freeing an unallocated GCHandle
         /// throws. This makes repeated disposal harmless.
         /// </summary>
