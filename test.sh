@@ -1,0 +1,10 @@
+#!/usr/bin/env bash
+# Builds everything and runs all tests under Mono, on a virtual display, with a fresh home folder
+# so that the tests' registry (trial) and settings.ini never touch the user's own.
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build TrackSkull.sln
+runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+HOME="$(mktemp -d)" MONO_IOMAP=all xvfb-run -a mono "$runner" \
+  002_CameraManagerNet/tests/bin/Debug/net48/CameraManagerNet.Tests.dll \
+  001_TrackSkullV21/tests/bin/Debug/net48/TrackSkullV21.Tests.dll
