@@ -4,7 +4,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Runs a user's action while a timer answers the modal windows it opens: each message box is
-''' recorded as "caption: text" and answered with answer; any other modal form is handed to onForm.
+''' recorded as "caption: text" and answered with answer; any other modal form is handed to onForm,
+''' which runs inside that form's own message loop, so the message boxes it opens are answered too.
 ''' </summary>
 Public Module UI
     Public Function Run(action As Action, Optional answer As DialogResult = DialogResult.OK, Optional onForm As Action(Of Form) = Nothing) As List(Of String)
@@ -19,7 +20,7 @@ Public Module UI
                                            f.DialogResult = answer
                                        End If
                                    ElseIf f.Modal AndAlso onForm IsNot Nothing AndAlso seen.Add(f) Then
-                                       onForm(f)
+                                       f.BeginInvoke(onForm, f)
                                    End If
                                Next
                            End Sub
@@ -28,6 +29,8 @@ Public Module UI
             action()
         Finally
             t.Dispose()
+            ' Takes the quit message that a closing Application.Exit leaves, before the next modal loop gets it.
+            Application.DoEvents()
         End Try
         Return messages
     End Function
