@@ -4,10 +4,10 @@ Module modINIFile
     Declare Auto Function GetPrivateProfileString Lib "kernel32" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     Private Declare Function WritePrivateProfileStringA Lib "kernel32.dll" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
     ''' <summary>
-    ''' Drops the version folder, keeping the trailing backslash, so every version shares one
-    ''' folder; Replace then renames the company folder.
+    ''' Drops the version folder, keeping the trailing separator (a backslash on Windows), so every
+    ''' version shares one folder; Replace then renames the company folder.
     ''' </summary>
-    Public strINIFilePath As String = (System.Windows.Forms.Application.UserAppDataPath.Substring(0, System.Windows.Forms.Application.UserAppDataPath.LastIndexOf("\")) + "\").Replace("WelroNex", "RennoRen")
+    Public strINIFilePath As String = (System.Windows.Forms.Application.UserAppDataPath.Substring(0, System.Windows.Forms.Application.UserAppDataPath.LastIndexOf(System.IO.Path.DirectorySeparatorChar)) + System.IO.Path.DirectorySeparatorChar).Replace("WelroNex", "RennoRen")
     'Set up the path for the ini file
     Public Function ReadKey(ByVal strINIFileName As String, ByVal strSection As String, _
     ByVal strKey As String) As String
