@@ -1,6 +1,20 @@
 Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: FirstStart>
+
+''' <summary>
+''' Each test begins as a first start: no settings.ini, and a new servo settings dialog.
+''' </summary>
+<AttributeUsage(AttributeTargets.Assembly)>
+Public Class FirstStartAttribute
+    Inherits Sdk.BeforeAfterTestAttribute
+
+    Public Overrides Sub Before(methodUnderTest As MethodInfo)
+        File.Delete(strINIFilePath & "settings.ini")
+        TrackSkullV21.My.MyProject.Forms.dlgPuppetOptions = Nothing
+    End Sub
+End Class
 
 ''' <summary>
 ''' Runs a user's action while a timer answers the modal windows it opens: each message box is
