@@ -808,7 +808,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ExportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportToolStripMenuItem.Click
+    Private Sub ExportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportToolStripMenuItem.Click, SendDebugInfoToolStripMenuItem.Click
 
         If SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
 
