@@ -30,6 +30,12 @@ Partial Public Class frmMain
 
         tmrPuppet.Stop()
         servoController.closePort()
+        tmrTrackIR.Stop()
+        trackIR.Disconnect()
+        If bolJoystickConnected Then
+            tmrJoyStick.Stop()
+            joystick.Disconnect()
+        End If
     End Sub
 
     ''' <summary>

@@ -46,11 +46,6 @@ Partial Public Class frmMain
         valueZ_Roll = 0
     End Sub
 
-    Private Sub frmMain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        tmrTrackIR.Stop()
-        trackIR.Disconnect()
-    End Sub
-
     ''' <summary>
     ''' Counts the frame and its markers and draws its picture. With exactly three markers (a
     ''' TrackClip: one on top, two lower at the sides) it reads the pose in the 640x480 picture:
