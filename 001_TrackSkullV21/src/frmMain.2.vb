@@ -52,11 +52,15 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
+        fillPorts()
+    End Sub
+
     Private Sub btnPuppetOptions_Click(sender As Object, e As EventArgs) Handles btnPuppetOptions.Click
         dlgPuppetOptions.ShowDialog()
     End Sub
 
-    Private Sub btnConnect_Click(sender As Object, e As EventArgs)
+    Private Sub btnConnect_Click(sender As Object, e As EventArgs) Handles btnConnect.Click
 
         Dim bytSend() As Byte = {}
 
@@ -250,7 +254,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cmbCard_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbCard_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCard.SelectedIndexChanged
 
         Dim default_servo_val As Integer
         cmbBaudRate.Enabled = True
@@ -326,7 +330,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cmbCOMPort_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbCOMPort_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCOMPort.SelectedIndexChanged
         If cmbCOMPort.Text.StartsWith("ENTTEC") Then
             cmbBaudRate.Enabled = False
         Else
