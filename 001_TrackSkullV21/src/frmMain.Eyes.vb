@@ -16,12 +16,7 @@ Partial Public Class frmMain
             Return False
         End If
 
-        If pEnable(11).Checked And servoController.isConnected Then
-            servoController.setEyeBrightness(CInt(pServo(11).Value) + 1, color)
-            If servoController.selectedCard.StartsWith("DMX") Then
-                servoController.sendDMX()
-            End If
-        End If
+        sendEye(CInt(pServo(11).Value) + 1, color)
         Return True
     End Function
 
@@ -35,14 +30,21 @@ Partial Public Class frmMain
         End If
 
         lblBright.Text = key
+        sendEye(CInt(pServo(11).Value), Val(key))
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Sets an eye address while the eyes are enabled and a controller is connected.
+    ''' </summary>
+    Private Sub sendEye(ByVal address As Integer, ByVal value As Integer)
         If pEnable(11).Checked And servoController.isConnected Then
-            servoController.setEyeBrightness(CInt(pServo(11).Value), Val(key))
+            servoController.setEyeBrightness(address, value)
             If servoController.selectedCard.StartsWith("DMX") Then
                 servoController.sendDMX()
             End If
         End If
-        Return True
-    End Function
+    End Sub
 
     ''' <summary>
     ''' The key of each menu item stands in brackets at the end of its text, as in "Red (R)".

@@ -1,14 +1,14 @@
 ''' <summary>
 ''' The puppet channels on dlgPuppetOptions' controls: 0-2 X, Y, Z; 3-5 JS1-JS3; 6-8 JSB1-JSB3; 9 PWR;
 ''' 10 BS; 11 EYE; 12 HSync. pValue: 0 the eye brightness, 1 the LOR unit. Where the dialog has no control
-''' for a slot, the one that means the same stands there (a button channel rests at its minimum), else a
-''' plain control of the same kind that is not shown.
+''' for a slot, a plain control of the same kind that is not shown stands there. A button channel's
+''' default starts at 0, so that on connect it goes to its minimum, where it rests.
 ''' </summary>
 Module modChannels
     Private ReadOnly unusedServo As New NumericUpDown
     Private ReadOnly unusedMin() As TextBox = {New TextBox, New TextBox, New TextBox, New TextBox}
     Private ReadOnly unusedMax() As TextBox = {New TextBox, New TextBox, New TextBox, New TextBox}
-    Private ReadOnly unusedDefault() As TextBox = {New TextBox, New TextBox, New TextBox, New TextBox}
+    Private ReadOnly unusedDefault() As TextBox = {New TextBox With {.Text = "0"}, New TextBox With {.Text = "0"}, New TextBox With {.Text = "0"}, New TextBox, New TextBox, New TextBox, New TextBox}
     Private ReadOnly unusedReverse() As CheckBox = {New CheckBox, New CheckBox, New CheckBox, New CheckBox, New CheckBox, New CheckBox, New CheckBox}
 
     Public ReadOnly Property pEnable() As CheckBox()
@@ -46,7 +46,7 @@ Module modChannels
     Public ReadOnly Property pDefault() As TextBox()
         Get
             With dlgPuppetOptions
-                Return {.txtDfltX, .txtDfltY, .txtDfltZ, .txtDfltJS1, .txtDfltJS2, .txtDfltJS3, .txtMinJSB1, .txtMinJSB2, .txtMinJSB3, unusedDefault(0), unusedDefault(1), unusedDefault(2), unusedDefault(3)}
+                Return {.txtDfltX, .txtDfltY, .txtDfltZ, .txtDfltJS1, .txtDfltJS2, .txtDfltJS3, unusedDefault(0), unusedDefault(1), unusedDefault(2), unusedDefault(3), unusedDefault(4), unusedDefault(5), unusedDefault(6)}
             End With
         End Get
     End Property

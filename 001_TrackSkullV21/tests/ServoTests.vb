@@ -64,7 +64,7 @@ Public Class Servo
         Loop
     End Sub
 
-    Private Shared Sub WithMain(action As Action(Of frmMain))
+    Friend Shared Sub WithMain(action As Action(Of frmMain))
         ' Lets what an earlier test left queued (the trial's Application.Exit) run first: else the new form starts disabled.
         Application.DoEvents()
         Dim f As New frmMain
@@ -79,7 +79,7 @@ Public Class Servo
     ''' <summary>
     ''' Enables exactly the given puppet channels; channels 0-8 go to the servo of their own number.
     ''' </summary>
-    Private Shared Sub Channels(ParamArray enabled() As Integer)
+    Friend Shared Sub Channels(ParamArray enabled() As Integer)
         For c = 0 To 12
             pEnable(c).Checked = enabled.Contains(c)
             If c <= 8 Then pServo(c).Value = c
@@ -87,7 +87,7 @@ Public Class Servo
         Next
     End Sub
 
-    Private Shared Function Choose(f As frmMain, card As String, port As String) As List(Of String)
+    Friend Shared Function Choose(f As frmMain, card As String, port As String) As List(Of String)
         f.cmbCOMPort.SelectedItem = port
         Return UI.Run(Sub() f.cmbCard.SelectedItem = card, DialogResult.Yes)
     End Function
@@ -131,6 +131,31 @@ Public Class Servo
                          Next
                      End Using
                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InPuppetModeChannels3To8FollowTheJoystickAnd0To2TheHead()
+        Dim stick = Path.GetTempFileName(), markers = Path.GetTempFileName()
+        File.WriteAllText(stick, "65535 0 32768 1 0 1")
+        File.WriteAllText(markers, "360,140 330,200 390,200")
+        Environment.SetEnvironmentVariable("TRACKSKULL_JOYSTICK_FILE", stick)
+        Environment.SetEnvironmentVariable("TRACKSKULL_CAMERA_FILE", markers)
+        WithMain(Sub(f)
+                     Using cable As New Cable
+                         f.btnRefresh.PerformClick()
+                         Channels(0, 1, 2, 3, 4, 5, 6, 7, 8)
+                         Choose(f, "SSC32", Cable.Port)
+                         f.tbSmoothing.Value = 0
+                         f.btnJSConnect.PerformClick()
+                         f.btnIRConnect.PerformClick()
+                         f.btnConnect.PerformClick()
+                         ' Yaw 0.25 and pitch 0.5 from the markers; axes at their ends and centre; buttons 1 and 3 pressed.
+                         cable.WaitFor("#3P2500" & vbCr & "#4P500" & vbCr & "#5P1500" & vbCr & "#6P2500" & vbCr & "#7P500" & vbCr & "#8P2500" & vbCr & "#0P1750" & vbCr & "#1P2000" & vbCr & "#2P1500" & vbCr)
+                         f.btnConnect.PerformClick()
+                     End Using
+                 End Sub)
+        Environment.SetEnvironmentVariable("TRACKSKULL_JOYSTICK_FILE", Nothing)
+        Environment.SetEnvironmentVariable("TRACKSKULL_CAMERA_FILE", Nothing)
     End Sub
 
     <Fact>
