@@ -6,11 +6,6 @@ Imports System.Text
 Partial Public Class frmMain
     Inherits Form
 
-    ''' <summary>
-    ''' Toggles puppet mode. Connecting validates the card and port, opens the port, switches on the
-    ''' extra channels, centres every enabled channel and starts tmrPuppet. Disconnecting reverses
-    ''' these steps.
-    ''' </summary>
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles Me.Load
         fillPorts()
 
@@ -66,6 +61,11 @@ Partial Public Class frmMain
         dlgPuppetOptions.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' Toggles puppet mode. Connecting validates the card and port, opens the port, switches on the
+    ''' extra channels, centres every enabled channel and starts tmrPuppet. Disconnecting reverses
+    ''' these steps.
+    ''' </summary>
     Private Sub btnConnect_Click(sender As Object, e As EventArgs) Handles btnConnect.Click
 
         Dim bytSend() As Byte = {}
