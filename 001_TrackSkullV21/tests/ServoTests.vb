@@ -65,8 +65,6 @@ Public Class Servo
     End Sub
 
     Friend Shared Sub WithMain(action As Action(Of frmMain))
-        ' Lets what an earlier test left queued (the trial's Application.Exit) run first: else the new form starts disabled.
-        Application.DoEvents()
         Dim f As New frmMain
         f.Show()
         Try
