@@ -135,7 +135,7 @@ Partial Public Class frmMain
                 MessageBox.Show("Please select a Controller and Port.", "Controller/Port Mismatch", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 Exit Sub
-            ElseIf (cmbCard.Text.StartsWith("DMX") And cmbCOMPort.Text.StartsWith("COM")) Then
+            ElseIf (cmbCard.Text.StartsWith("DMX") And Not cmbCOMPort.Text.StartsWith("ENTTEC")) Then
                 MessageBox.Show("DMX controllers must connect via an ENTTEC port.", "Controller/Port Mismatch", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 Exit Sub
@@ -501,7 +501,7 @@ Partial Public Class frmMain
             Application.DoEvents()
 
             'set wait in while loop
-            Do While timeTotal.ElapsedMilliseconds <= (dblWaitMS * (intReadings))
+            Do While bolRecord And timeTotal.ElapsedMilliseconds <= (dblWaitMS * (intReadings))
                 System.Threading.Thread.Sleep(1)
                 Application.DoEvents()
             Loop
@@ -647,14 +647,15 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Measures rows per second and nudges dblWaitMS toward 30. Below 29 it takes 1 ms off and
-    ''' below 29.99 it takes 0.05 ms off. Above 31 it adds 1 ms and above 30.01 it adds 0.05 ms.
-    ''' Between 29.99 and 30.01 nothing changes.
+    ''' Measures rows per second and nudges dblWaitMS toward the target: 30 with "Sync with Audio",
+    ''' else the rate numTimeAdj_ValueChanged sets. More than 1 below it takes 1 ms off and more
+    ''' than 0.01 below it takes 0.05 ms off. More than 1 above it adds 1 ms and more than 0.01
+    ''' above it adds 0.05 ms. Within 0.01 of it nothing changes.
     ''' </summary>
     Private Sub tmrFPS_Tick(sender As Object, e As EventArgs) Handles tmrFPS.Tick
-        ' This local dblFPS hides the field of the same name that numTimeAdj_ValueChanged sets, so
-        ' the field is not read or changed here.
+        ' The local dblFPS is the measured rate; Me.dblFPS is the target that numTimeAdj sets.
         Dim dblFPS As Double
+        Dim dblTarget As Double = If(timeSetting, 30, Me.dblFPS)
 
         If audioLoaded And timeSetting Then
             ' In audio sync mode the player position is the clock, so the rate is rows per second
@@ -668,13 +669,13 @@ Partial Public Class frmMain
 
         If bolRecord Then
             If timeTotal.ElapsedMilliseconds > 2000 Then 'skip first 2 seconds
-                If dblFPS < 29 Then
+                If dblFPS < dblTarget - 1 Then
                     dblWaitMS = dblWaitMS - 1
-                ElseIf dblFPS < 29.99 Then
+                ElseIf dblFPS < dblTarget - 0.01 Then
                     dblWaitMS = dblWaitMS - 0.05
-                ElseIf dblFPS > 31 Then
+                ElseIf dblFPS > dblTarget + 1 Then
                     dblWaitMS = dblWaitMS + 1
-                ElseIf dblFPS > 30.01 Then
+                ElseIf dblFPS > dblTarget + 0.01 Then
                     dblWaitMS = dblWaitMS + 0.05
                 End If
             End If

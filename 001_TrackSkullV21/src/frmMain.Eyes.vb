@@ -7,8 +7,8 @@ Partial Public Class frmMain
     Private bolDebug As Boolean
 
     ''' <summary>
-    ''' A colour letter sets the eye colour on the address after the BoC's eye address. Returns False,
-    ''' and sends nothing, for any other key.
+    ''' A colour letter sets the eye colour on the address after the BoC's eye address. Returns
+    ''' whether it went to the eyes: False for any other key, and while the eyes can't be reached.
     ''' </summary>
     Private Function setEyeColor(ByVal key As Char) As Boolean
         Dim color As Integer = EyeColors.IndexOf(key)
@@ -16,35 +16,37 @@ Partial Public Class frmMain
             Return False
         End If
 
-        sendEye(CInt(pServo(11).Value) + 1, color)
-        Return True
+        Return sendEye(CInt(pServo(11).Value) + 1, color)
     End Function
 
     ''' <summary>
     ''' A digit sets the eye brightness on the BoC's eye address: 0 Off, 1 Slow Strobe, 2 Fast Strobe,
-    ''' 3 Dimmest ... 9 Brightest. Returns False, and sends nothing, for any other key.
+    ''' 3 Dimmest ... 9 Brightest, and shows it. Returns whether it went to the eyes: False for any
+    ''' other key, and while the eyes can't be reached.
     ''' </summary>
     Private Function setEyeBrightness(ByVal key As Char) As Boolean
-        If Not Char.IsDigit(key) Then
+        If Not Char.IsDigit(key) OrElse Not sendEye(CInt(pServo(11).Value), Val(key)) Then
             Return False
         End If
 
         lblBright.Text = key
-        sendEye(CInt(pServo(11).Value), Val(key))
         Return True
     End Function
 
     ''' <summary>
-    ''' Sets an eye address while the eyes are enabled and a controller is connected.
+    ''' Sets an eye address while the eyes are enabled and a controller is connected, and returns
+    ''' whether it did.
     ''' </summary>
-    Private Sub sendEye(ByVal address As Integer, ByVal value As Integer)
+    Private Function sendEye(ByVal address As Integer, ByVal value As Integer) As Boolean
         If pEnable(11).Checked And servoController.isConnected Then
             servoController.setEyeBrightness(address, value)
             If servoController.selectedCard.StartsWith("DMX") Then
                 servoController.sendDMX()
             End If
+            Return True
         End If
-    End Sub
+        Return False
+    End Function
 
     ''' <summary>
     ''' The key of each menu item stands in brackets at the end of its text, as in "Red (R)".

@@ -1,7 +1,7 @@
 Partial Public Class frmMain
     ''' <summary>
-    ''' Records through tmrRecord_Tick from row 0, on a clock started here, and with "Sync with
-    ''' Audio" plays the loaded audio from the same moment, so the loop stops at its end.
+    ''' Records through tmrRecord_Tick from row 0, on a clock started here, and plays the loaded audio
+    ''' from the same moment; with "Sync with Audio" the loop stops at its end.
     ''' </summary>
     Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles btnStart.Click
         btnStart.Enabled = False
@@ -10,7 +10,7 @@ Partial Public Class frmMain
         bolRePlay = False
         timeTotal.Restart()
 
-        If audioLoaded And timeSetting Then
+        If audioLoaded Then
             wmPlayer.Ctlcontrols.play()
         End If
 
@@ -37,11 +37,12 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Ends recording or replay and stops the audio. Only a recording keeps its number of rows in
-    ''' intReadingsTotal; with nothing running nothing else changes.
+    ''' Ends recording or replay and stops the audio and the clock. Only a recording keeps its number
+    ''' of rows in intReadingsTotal; with nothing running nothing else changes.
     ''' </summary>
     Private Sub picStop_Click(sender As Object, e As EventArgs) Handles btnStop.Click
         tmrRecord.Stop()
+        timeTotal.Stop()
 
         If bolRecord And Not bolRePlay Then
             intReadingsTotal = intReadings

@@ -125,17 +125,20 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Draws the head turned by yaw, pitch and roll (1 is 45 degrees), set into the middle of the
-    ''' depth range. A lost device turns StopRendering True, so Init makes it again.
+    ''' depth range: the joystick's axes with Source = Joystick, else the head-tracking pose. A lost
+    ''' device turns StopRendering True, so Init makes it again.
     ''' </summary>
     Private Sub updateSkull()
         If StopRendering Then
             Return
         End If
 
+        Dim pose() As Double = If(bolUseJoystick, dblAxis, {valueX_Yaw, valueY_Pitch, valueZ_Roll})
+
         Try
             d3dDevice.Clear(ClearFlags.Target, Color.Black, 1.0F, 0)
             d3dDevice.BeginScene()
-            d3dDevice.Transform.World = Matrix.Multiply(Matrix.RotationYawPitchRoll(valueX_Yaw * Math.PI / 4, valueY_Pitch * Math.PI / 4, valueZ_Roll * Math.PI / 4), Matrix.Translation(0, 0, 0.5))
+            d3dDevice.Transform.World = Matrix.Multiply(Matrix.RotationYawPitchRoll(pose(0) * Math.PI / 4, pose(1) * Math.PI / 4, pose(2) * Math.PI / 4), Matrix.Translation(0, 0, 0.5))
             d3dDevice.VertexFormat = CustomVertex.PositionColored.Format
             d3dDevice.SetStreamSource(0, vertexBuffer, 0)
             d3dDevice.DrawPrimitives(PrimitiveType.TriangleList, 0, 8)

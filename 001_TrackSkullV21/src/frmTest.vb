@@ -93,7 +93,7 @@ Public Class frmTest
             MessageBox.Show("Please select a Controller and Port.", "Controller/Port Mismatch", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
-        If (cmbController.Text.StartsWith("DMX")) And (cmbCOMPort.Text.StartsWith("COM")) Then
+        If (cmbController.Text.StartsWith("DMX")) And (Not cmbCOMPort.Text.StartsWith("ENTTEC")) Then
             MessageBox.Show("DMX controllers must be connected via an ENTTEC port.")
             Return
         ElseIf (Not cmbController.Text.StartsWith("DMX")) And (cmbCOMPort.Text.StartsWith("ENTTEC")) Then

@@ -49,6 +49,8 @@ Public Class EyesOnTheBoC
         Servo.WithMain(Sub(f)
                            Servo.Channels(11)
                            Servo.Choose(f, "DMX BoC", "ENTTEC_Open")
+                           ' Not connected, the keys are left to the focused box.
+                           Assert.False(Key(f, "r"c) Or Key(f, "7"c))
                            f.btnConnect.PerformClick()
                            Assert.True(Key(f, "r"c))
                            Assert.True(Key(f, "7"c))

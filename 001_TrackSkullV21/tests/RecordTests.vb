@@ -43,6 +43,19 @@ Public Class RecordTests
         PumpUntil(Function() form.btnStart.Enabled)
     End Sub
 
+    ''' <summary>
+    ''' Loads a WAV file of the given seconds of 8 kHz, 8-bit mono silence through Browse.
+    ''' </summary>
+    Private Sub LoadAudio(seconds As Integer)
+        Dim wav = Path.Combine(folder, "silence.wav")
+        Using w As New BinaryWriter(IO.File.Create(wav))
+            w.Write(Text.Encoding.ASCII.GetBytes("RIFF")) : w.Write(36 + 8000 * seconds) : w.Write(Text.Encoding.ASCII.GetBytes("WAVEfmt "))
+            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8))
+            w.Write(Text.Encoding.ASCII.GetBytes("data")) : w.Write(8000 * seconds) : w.Write(Enumerable.Repeat(CByte(128), 8000 * seconds).ToArray())
+        End Using
+        UI.Run(Sub() form.btnBrowse.PerformClick(), onForm:=Sub(f) FileDialogs.Pick(f, wav))
+    End Sub
+
     Private Function Export() As String()
         Dim file = Path.Combine(folder, "rows.csv")
         UI.Run(Sub() form.btnSave.PerformClick(), onForm:=Sub(f) FileDialogs.Pick(f, file))
@@ -86,19 +99,17 @@ Public Class RecordTests
 
         Assert.EndsWith("Frames " & lines.Length, form.lblRecording.Text)
         Assert.InRange(lines.Length, 20, 50)
+        ' Stop stopped the clock, so the time shown stays.
+        Dim shown = form.lblRecording.Text
+        Threading.Thread.Sleep(1100)
+        Application.DoEvents()
+        Assert.Equal(shown, form.lblRecording.Text)
         Assert.All(lines, Sub(line) Assert.Equal("0,0,0,1,0,0,0,0,0", line))
     End Sub
 
     <Fact>
     Public Sub RecordingWithSyncedAudioStopsByItselfAtTheAudiosEnd()
-        ' One second of 8 kHz, 8-bit mono silence.
-        Dim wav = Path.Combine(folder, "short.wav")
-        Using w As New BinaryWriter(IO.File.Create(wav))
-            w.Write(Text.Encoding.ASCII.GetBytes("RIFF")) : w.Write(36 + 8000) : w.Write(Text.Encoding.ASCII.GetBytes("WAVEfmt "))
-            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8))
-            w.Write(Text.Encoding.ASCII.GetBytes("data")) : w.Write(8000) : w.Write(Enumerable.Repeat(CByte(128), 8000).ToArray())
-        End Using
-        UI.Run(Sub() form.btnBrowse.PerformClick(), onForm:=Sub(f) FileDialogs.Pick(f, wav))
+        LoadAudio(1)
         form.rbAudioSync.Checked = True
 
         Dim messages = UI.Run(Sub()
@@ -108,6 +119,23 @@ Public Class RecordTests
 
         Assert.Equal({"End of Audio File Reached: Recording Complete"}, messages)
         Assert.InRange(Export().Length, 20, 45)
+    End Sub
+
+    <Fact>
+    Public Sub WithPercentAdjustmentRecordPlaysTheAudioAndPacesTowardTheAdjustedRate()
+        LoadAudio(5)
+        form.rbTimeAdjust.Checked = True
+        form.numTimeAdj.Value = -10
+        Dim played = False
+        Record(250, Function(tick)
+                        played = played Or form.wmPlayer.Ctlcontrols.currentPosition > 0
+                        Return tick < 14
+                    End Function)
+        Assert.True(played)
+        ' Rows came about 30 a second, more than 1 above the 27 that -10 % sets, so each check after
+        ' the first 2 seconds lengthened the wait by 1 ms.
+        Dim waitMS = CDbl(GetType(frmMain).GetField("dblWaitMS", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form))
+        Assert.True(waitMS > 1000 / 30 + 1.5, waitMS.ToString())
     End Sub
 
     <Fact>

@@ -222,17 +222,22 @@ Public Class Servo
     <Fact>
     Public Sub ConnectRefusesAMismatchedControllerAndPort()
         Environment.SetEnvironmentVariable("TRACKSKULL_ENTTEC_FILE", Path.GetTempFileName())
-        WithMain(Sub(f)
-                     ' Under Mono the serial ports are /dev/tty*, so a Windows name stands in for the "COM" rule.
-                     f.cmbCOMPort.Items.Add("COM1")
-                     For Each t In {({"SSC32", Nothing, "Please select a Controller and Port."}),
-                                    ({"DMX 8bit", "COM1", "DMX controllers must connect via an ENTTEC port."}),
-                                    ({"SSC32", "ENTTEC_Open", "Non-DMX controllers must connect via a com port (not ENTTEC)"})}
-                         Choose(f, t(0), t(1))
-                         Assert.Equal({"Controller/Port Mismatch: " & t(2)}, UI.Run(Sub() f.btnConnect.PerformClick()))
-                         Assert.Equal("  Click to Connect", f.btnConnect.Text)
-                     Next
-                 End Sub)
+        Using cable As New Cable
+            WithMain(Sub(f)
+                         f.btnRefresh.PerformClick()
+                         For Each t In {({"SSC32", Nothing, "Please select a Controller and Port."}),
+                                        ({"DMX 8bit", Cable.Port, "DMX controllers must connect via an ENTTEC port."}),
+                                        ({"SSC32", "ENTTEC_Open", "Non-DMX controllers must connect via a com port (not ENTTEC)"})}
+                             Choose(f, t(0), t(1))
+                             Assert.Equal({"Controller/Port Mismatch: " & t(2)}, UI.Run(Sub() f.btnConnect.PerformClick()))
+                             Assert.Equal("  Click to Connect", f.btnConnect.Text)
+                         Next
+                         Choose(f, "DMX 8bit", "ENTTEC_Open")
+                         Assert.Empty(UI.Run(Sub() f.btnConnect.PerformClick()))
+                         Assert.Equal("  Click to Disconnect", f.btnConnect.Text)
+                         f.btnConnect.PerformClick()
+                     End Sub)
+        End Using
         Environment.SetEnvironmentVariable("TRACKSKULL_ENTTEC_FILE", Nothing)
     End Sub
 
@@ -242,6 +247,9 @@ Public Class Servo
             Dim t As New frmTest
             t.Show()
             CType(t.Controls.Find("cmbCOMPort", True)(0), ComboBox).SelectedItem = Cable.Port
+            t.cmbController.SelectedItem = "DMX 8bit"
+            Assert.Equal({": DMX controllers must be connected via an ENTTEC port."}, UI.Run(Sub() t.btnConnect.PerformClick()))
+            Assert.False(t.servoController.isConnected)
             t.cmbController.SelectedItem = "SSC32"
             t.btnConnect.PerformClick()
             Assert.True(t.servoController.isConnected)

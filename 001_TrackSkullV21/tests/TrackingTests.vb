@@ -93,6 +93,33 @@ Public Class TrackingTests
         main.Close()
     End Sub
 
+    ''' <summary>
+    ''' The yaw, pitch and roll (1 is 45 degrees) that the head was last drawn turned by, read back
+    ''' from its world transform (roll, then pitch, then yaw).
+    ''' </summary>
+    Private Shared Function Drawn(main As frmMain) As Double()
+        Dim w = main.d3dDevice.Transform.World
+        Return {Math.Atan2(w.M31, w.M33), -Math.Asin(w.M32), Math.Atan2(w.M12, w.M22)}.Select(Function(a) Math.Round(a / (Math.PI / 4), 2)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub TheHeadIsDrawnTurnedByTheInputThatSourceChooses()
+        Dim stick = Path.GetTempFileName()
+        File.WriteAllText(stick, "0 65535 16384 0 0 0")
+        Environment.SetEnvironmentVariable("TRACKSKULL_JOYSTICK_FILE", stick)
+        Dim main = Connected("400,200 370,260 430,260")
+        main.btnJSConnect.PerformClick()
+        main.radJoystick.Checked = True
+        Pump(1500)
+        Assert.Equal({-1.0, 1.0, -0.5}, Drawn(main))
+
+        main.radCamera.Checked = True
+        Pump(600)
+        Assert.Equal({0.5, 0.0, 0.0}, Drawn(main))
+        main.Close()
+        Environment.SetEnvironmentVariable("TRACKSKULL_JOYSTICK_FILE", Nothing)
+    End Sub
+
     <Fact>
     Public Sub WithNoCameraConnectSaysNoneWasFound()
         Environment.SetEnvironmentVariable("TRACKSKULL_CAMERA_FILE", Nothing)
