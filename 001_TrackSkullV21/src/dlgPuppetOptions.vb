@@ -139,8 +139,11 @@ Public Class dlgPuppetOptions
         If Not (IsNumeric(sender.text)) Then
             MessageBox.Show("Value must be numeric")
             e.Cancel = True
-        ElseIf CInt(sender.text) < 0 Then
+        ElseIf CDbl(sender.text) < 0 Then
             MessageBox.Show("Value must be non-negative.")
+            e.Cancel = True
+        ElseIf CDbl(sender.text) > Integer.MaxValue Then
+            MessageBox.Show("Value must be at most " & Integer.MaxValue & ".")
             e.Cancel = True
         End If
 

@@ -1,7 +1,7 @@
 Public Class frmTest
     Public servoController As New clsServoControl
     Private Sub btnGo_Click(sender As Object, e As EventArgs) Handles btnGo.Click
-        If String.IsNullOrEmpty(txtServo.Text) Or String.IsNullOrEmpty(txtPosition.Text) Then
+        If Not IsNumeric(txtServo.Text) Or Not IsNumeric(txtPosition.Text) Then
             MessageBox.Show("Please enter a Servo and Position #.", "Missing values", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If

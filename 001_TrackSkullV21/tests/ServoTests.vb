@@ -254,6 +254,9 @@ Public Class Servo
             t.btnConnect.PerformClick()
             Assert.True(t.servoController.isConnected)
             Assert.Equal({"Missing values: Please enter a Servo and Position #."}, UI.Run(Sub() t.btnGo.PerformClick()))
+            t.txtServo.Text = "two"
+            t.txtPosition.Text = "1234"
+            Assert.Equal({"Missing values: Please enter a Servo and Position #."}, UI.Run(Sub() t.btnGo.PerformClick()))
             t.txtServo.Text = "2"
             t.txtPosition.Text = "1234"
             t.btnGo.PerformClick()

@@ -3,8 +3,8 @@ using System.Runtime.InteropServices;
 
 namespace CameraManagerNet {
     /// <summary>
-    /// Holds a native bitmap struct in unmanaged memory from AllocHGlobal. Nothing shown here ever
-    /// frees it, so each instance keeps that block.
+    /// Holds a native bitmap struct in unmanaged memory from AllocHGlobal, freed when the instance
+    /// is finalized.
     /// </summary>
     public unsafe class BitmapM {
         private CameraLibrary.Bitmap* m_Bitmap;
@@ -41,6 +41,10 @@ namespace CameraManagerNet {
                 throw;
             }
             m_Bitmap = bitmap;
+        }
+
+        ~BitmapM(){
+            Marshal.FreeHGlobal((IntPtr)m_Bitmap);
         }
     }
 }

@@ -238,15 +238,19 @@ namespace CameraManagerNet {
         }
 
     /// <summary>
-    /// Both branches call Release, so calling Dispose twice releases the frame twice.
+    /// Both branches call Release once; the pointer is cleared, so a second Dispose does nothing.
     /// </summary>
     protected virtual void Dispose(bool disposing)
     {
+        if (m_Frame == null){
+            return;
+        }
         if (disposing){
             destroy();
         }else{
             finalize();
         }
+        m_Frame = null;
     }
 
     public void Dispose()

@@ -4,10 +4,11 @@ using System.Runtime.InteropServices;
 namespace CameraManagerNet {
     /// <summary>
     /// Wraps a native object pointer. It owns the memory only when the parameterless constructor
-    /// allocated it. Nothing shown frees either kind.
+    /// allocated it, and frees that kind when finalized.
     /// </summary>
     public unsafe class ObjectM {
             private CameraLibrary.cObject* m_Object;
+            private bool m_Owned;
 
             public ObjectM(){
                 // Allocated first so the block can be freed if native construction throws.
@@ -19,6 +20,13 @@ namespace CameraManagerNet {
                     throw;
                 }
                 m_Object = obj;
+                m_Owned = true;
+            }
+
+            ~ObjectM(){
+                if (m_Owned){
+                    Marshal.FreeHGlobal((IntPtr)m_Object);
+                }
             }
 
             /// <summary>

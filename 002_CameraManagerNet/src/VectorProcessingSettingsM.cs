@@ -7,6 +7,7 @@ namespace CameraManagerNet
     public class VectorProcessingSettingsM : IDisposable
     {
         internal unsafe CameraLibrary.cVectorProcessingSettings* m_VectorProcessingSettings;
+        private bool m_Owned;
 
         internal unsafe VectorProcessingSettingsM(CameraLibrary.cVectorProcessingSettings* A_0)
         {
@@ -15,12 +16,13 @@ namespace CameraManagerNet
         }
 
         /// <summary>
-        /// This leaves the pointer null, so every property access on such an instance dereferences
-        /// null.
+        /// Owns a zeroed native settings block of its own, which Dispose frees.
         /// </summary>
         public unsafe VectorProcessingSettingsM()
         {
-            this.m_VectorProcessingSettings = null;
+            this.m_VectorProcessingSettings = (CameraLibrary.cVectorProcessingSettings*)Marshal.AllocHGlobal(sizeof(CameraLibrary.cVectorProcessingSettings));
+            *this.m_VectorProcessingSettings = new CameraLibrary.cVectorProcessingSettings();
+            this.m_Owned = true;
         }
 
         private void FreeResourceHandle()
@@ -74,8 +76,14 @@ namespace CameraManagerNet
         }
 
         [HandleProcessCorruptedStateExceptions]
-        protected virtual void Dispose(bool A_0)
+        protected virtual unsafe void Dispose(bool A_0)
         {
+            if (this.m_Owned)
+            {
+                Marshal.FreeHGlobal((IntPtr)this.m_VectorProcessingSettings);
+                this.m_VectorProcessingSettings = null;
+                this.m_Owned = false;
+            }
         }
 
         public void Dispose()

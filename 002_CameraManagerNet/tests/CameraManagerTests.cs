@@ -45,6 +45,7 @@ public class CameraManagerTests
             Assert.Equal(255, Marshal.ReadByte(pixels, 24 * 64 + 32));
             Assert.Equal(0, Marshal.ReadByte(pixels, 0));
             Marshal.FreeHGlobal(pixels);
+            frame.Dispose();
         }
         for (int i = 0; i < 2; i++)
         {
@@ -66,6 +67,11 @@ public class CameraManagerTests
         Assert.Equal(2, vector.MarkerCount());
         vector.BeginFrame();
         Assert.Equal(0, vector.MarkerCount());
+        using (VectorProcessingSettingsM settings = new VectorProcessingSettingsM())
+        {
+            settings.ShowPivotPoint = true;
+            Assert.Equal(new[] { true, false }, new[] { settings.ShowPivotPoint, settings.ShowProcessed });
+        }
     }
 
     [Fact]
