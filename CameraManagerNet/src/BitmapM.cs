@@ -32,10 +32,9 @@ namespace CameraManagerNet {
         public BitmapM(int pixelWidth, int pixelHeight, int byteSpan, BitmapM.ColorDepthM cd,IntPtr pbits){
             // The pixel buffer is passed as a raw pointer, so the caller must keep that memory
             // alive and at least byteSpan times pixelHeight bytes.
-            byte* pbits_native = (byte*)pbits.ToPointer();
             CameraLibrary.Bitmap* bitmap = (CameraLibrary.Bitmap*)Marshal.AllocHGlobal(sizeof(CameraLibrary.Bitmap));
             try {
-                *bitmap = new CameraLibrary.Bitmap(pixelWidth, pixelHeight, byteSpan, (CameraLibrary.Bitmap.ColorDepth)cd,pbits_native);
+                *bitmap = new CameraLibrary.Bitmap(pixelWidth, pixelHeight, byteSpan, (CameraLibrary.Bitmap.ColorDepth)cd,(byte*)pbits.ToPointer());
             } catch {
                 Marshal.FreeHGlobal((IntPtr)bitmap);
                 throw;

@@ -279,14 +279,12 @@ namespace CameraManagerNet
         /// </summary>
         public unsafe void GetBlockingMask(IntPtr BufferPtr, int BufferSize)
         {
-            byte* t = (byte*)BufferPtr.ToPointer();
-            Module1.Camera_GetBlockingMask(this.m_Cam, t, BufferSize);
+            Module1.Camera_GetBlockingMask(this.m_Cam, (byte*)BufferPtr.ToPointer(), BufferSize);
         }
 
         public unsafe void SetBlockingMask(IntPtr BufferPtr, int BufferSize)
         {
-            byte* t = (byte*)BufferPtr.ToPointer();
-            Module1.Camera_SetBlockingMask(this.m_Cam, t, BufferSize);
+            Module1.Camera_SetBlockingMask(this.m_Cam, (byte*)BufferPtr.ToPointer(), BufferSize);
         }
 
         public unsafe int BlockingMaskWidth()
@@ -330,14 +328,9 @@ namespace CameraManagerNet
         /// </summary>
         public unsafe void SetName(string Name)
         {
-            sbyte* t;
-            IntPtr bz = Marshal.StringToHGlobalAnsi(Name);
-            t = (sbyte*)bz.ToPointer();
-            Module1.Camera_SetName(this.m_Cam, t);
-            // Rebuilds the IntPtr from the same address so FreeHGlobal releases exactly what
-            // StringToHGlobalAnsi allocated.
-            IntPtr intPtr = new IntPtr((void*)t);
-            Marshal.FreeHGlobal(intPtr);
+            IntPtr name = Marshal.StringToHGlobalAnsi(Name);
+            Module1.Camera_SetName(this.m_Cam, (sbyte*)name.ToPointer());
+            Marshal.FreeHGlobal(name);
         }
 
         public unsafe bool IsInitilized()
@@ -399,10 +392,10 @@ namespace CameraManagerNet
         /// </summary>
         public unsafe FrameM GetFrame()
         {
-            CameraLibrary.Frame* t = Module1.Camera_GetFrame(this.m_Cam);
-            if (t != null)
+            CameraLibrary.Frame* frame = Module1.Camera_GetFrame(this.m_Cam);
+            if (frame != null)
             {
-                return new FrameM(t);
+                return new FrameM(frame);
             }
             return null;
         }
@@ -412,10 +405,10 @@ namespace CameraManagerNet
         /// </summary>
         public unsafe FrameM GetLatestFrame()
         {
-            CameraLibrary.Frame* t = Module1.Camera_GetLatestFrame(this.m_Cam);
-            if (t != null)
+            CameraLibrary.Frame* frame = Module1.Camera_GetLatestFrame(this.m_Cam);
+            if (frame != null)
             {
-                return new FrameM(t);
+                return new FrameM(frame);
             }
             return null;
         }
@@ -425,9 +418,9 @@ namespace CameraManagerNet
         /// native camera alone.
         /// </summary>
         [HandleProcessCorruptedStateExceptions]
-        protected virtual void Dispose(bool A_0)
+        protected virtual void Dispose(bool disposing)
         {
-            if (A_0)
+            if (disposing)
             {
                 this.FreeResourceHandle();
             }

@@ -100,9 +100,9 @@ namespace CameraManagerNet
         /// back into this object.
         /// </summary>
         [HandleProcessCorruptedStateExceptions]
-        protected virtual void Dispose(bool A_0)
+        protected virtual void Dispose(bool disposing)
         {
-            if (A_0)
+            if (disposing)
             {
                 this.FreeResourceHandle();
             }
@@ -149,22 +149,21 @@ namespace CameraManagerNet
                 [MethodImpl(MethodImplOptions.Synchronized)]
                 add
                 {
-                    this.ConnectedDelegate = (CameraConnected)Delegate.Combine(this.ConnectedDelegate, value);
+                    this.ConnectedDelegate += value;
                 }
                 [MethodImpl(MethodImplOptions.Synchronized)]
                 remove
                 {
-                    this.ConnectedDelegate = (CameraConnected)Delegate.Remove(this.ConnectedDelegate, value);
+                    this.ConnectedDelegate -= value;
                 }
             }
 
-            [SpecialName]
             protected virtual void raise_Connected()
             {
-                CameraConnected t = this.ConnectedDelegate;
-                if (t != null)
+                CameraConnected handler = this.ConnectedDelegate;
+                if (handler != null)
                 {
-                    t();
+                    handler();
                 }
             }
 
@@ -173,22 +172,21 @@ namespace CameraManagerNet
                 [MethodImpl(MethodImplOptions.Synchronized)]
                 add
                 {
-                    this.RemovedDelegate = (CameraRemoved)Delegate.Combine(this.RemovedDelegate, value);
+                    this.RemovedDelegate += value;
                 }
                 [MethodImpl(MethodImplOptions.Synchronized)]
                 remove
                 {
-                    this.RemovedDelegate = (CameraRemoved)Delegate.Remove(this.RemovedDelegate, value);
+                    this.RemovedDelegate -= value;
                 }
             }
 
-            [SpecialName]
             protected virtual void raise_Removed()
             {
-                CameraRemoved t = this.RemovedDelegate;
-                if (t != null)
+                CameraRemoved handler = this.RemovedDelegate;
+                if (handler != null)
                 {
-                    t();
+                    handler();
                 }
             }
 
@@ -197,22 +195,21 @@ namespace CameraManagerNet
                 [MethodImpl(MethodImplOptions.Synchronized)]
                 add
                 {
-                    this.InitializedDelegate = (CameraInitialized)Delegate.Combine(this.InitializedDelegate, value);
+                    this.InitializedDelegate += value;
                 }
                 [MethodImpl(MethodImplOptions.Synchronized)]
                 remove
                 {
-                    this.InitializedDelegate = (CameraInitialized)Delegate.Remove(this.InitializedDelegate, value);
+                    this.InitializedDelegate -= value;
                 }
             }
 
-            [SpecialName]
             protected virtual void raise_Initialized()
             {
-                CameraInitialized t = this.InitializedDelegate;
-                if (t != null)
+                CameraInitialized handler = this.InitializedDelegate;
+                if (handler != null)
                 {
-                    t();
+                    handler();
                 }
             }
 

@@ -33,10 +33,10 @@ namespace CameraManagerNet
         /// </summary>
         public unsafe CameraM GetCameraM()
         {
-            CameraLibrary.Camera* t = Module1.CameraManager_GetCamera(Module1.CameraManager_X());
-            if (t != null)
+            CameraLibrary.Camera* camera = Module1.CameraManager_GetCamera(Module1.CameraManager_X());
+            if (camera != null)
             {
-                return new CameraM(t);
+                return new CameraM(camera);
             }
             return null;
         }
@@ -61,9 +61,9 @@ namespace CameraManagerNet
         /// manager as well.
         /// </summary>
         [HandleProcessCorruptedStateExceptions]
-        protected virtual unsafe void Dispose(bool A_0)
+        protected virtual unsafe void Dispose(bool disposing)
         {
-            if (A_0)
+            if (disposing)
             {
                 Module1.CameraManager_Shutdown(Module1.CameraManager_X());
                 return;

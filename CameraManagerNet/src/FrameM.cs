@@ -29,8 +29,7 @@ namespace CameraManagerNet {
                 return null;
             }
 
-            ObjectM mobj = new ObjectM(obj);
-            return mobj;
+            return new ObjectM(obj);
         }
         public int Width {
             get{
@@ -189,8 +188,7 @@ namespace CameraManagerNet {
         /// </summary>
         public int CompressedImage(IntPtr buffPtr, int BufferSize)
         {
-          byte* buff = (byte*)buffPtr.ToPointer();
-          return m_Frame->CompressedImage(buff, BufferSize);
+          return m_Frame->CompressedImage((byte*)buffPtr.ToPointer(), BufferSize);
         }
 
         /// <summary>
@@ -199,13 +197,12 @@ namespace CameraManagerNet {
         /// </summary>
         public IntPtr GetGrayscaleData()
         {
-          byte* src1 = m_Frame->GetGrayscaleData();
-          if (src1 == null){
+          byte* data = m_Frame->GetGrayscaleData();
+          if (data == null){
             return IntPtr.Zero;
           }
 
-          IntPtr src = new IntPtr(src1);
-          return src;
+          return new IntPtr(data);
         }
 
         public int GetGrayscaleDataSize()
@@ -228,8 +225,7 @@ namespace CameraManagerNet {
         /// </summary>
         public void Rasterize(uint Width, uint Height, uint Span, uint BitsPerPixel, IntPtr buffPtr){
 
-        sbyte* buff = (sbyte*)buffPtr.ToPointer();
-        m_Frame->Rasterize(Width, Height, Span, BitsPerPixel, buff);
+        m_Frame->Rasterize(Width, Height, Span, BitsPerPixel, (sbyte*)buffPtr.ToPointer());
         }
 
         private void finalize()

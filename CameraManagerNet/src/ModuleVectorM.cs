@@ -7,10 +7,9 @@ namespace CameraManagerNet
         /// <summary>
         /// Takes ownership of the pointer without copying it. Nothing in this class ever frees it.
         /// </summary>
-        protected unsafe ModuleVectorM(CameraLibrary.cModuleVector* A_0)
+        protected unsafe ModuleVectorM(CameraLibrary.cModuleVector* module)
         {
-            this.m_ModuleVector = null;
-            this.m_ModuleVector = A_0;
+            this.m_ModuleVector = module;
         }
 
         /// <summary>
@@ -18,20 +17,20 @@ namespace CameraManagerNet
         /// </summary>
         public static unsafe ModuleVectorM Create()
         {
-            CameraLibrary.cModuleVector* t = Module1.cModuleVector_Create();
-            if (t != null)
+            CameraLibrary.cModuleVector* module = Module1.cModuleVector_Create();
+            if (module != null)
             {
-                return new ModuleVectorM(t);
+                return new ModuleVectorM(module);
             }
             return null;
         }
 
         public unsafe VectorSettingsM Settings()
         {
-            CameraLibrary.cVectorSettings* t = Module1.cModuleVector_Settings(this.m_ModuleVector);
-            if (t != null)
+            CameraLibrary.cVectorSettings* settings = Module1.cModuleVector_Settings(this.m_ModuleVector);
+            if (settings != null)
             {
-                return new VectorSettingsM(t);
+                return new VectorSettingsM(settings);
             }
             return null;
         }
@@ -47,28 +46,25 @@ namespace CameraManagerNet
         /// </summary>
         public unsafe void BeginFrame()
         {
-            CameraLibrary.cModuleVector* t = this.m_ModuleVector;
-            if (t != null)
+            if (this.m_ModuleVector != null)
             {
-                Module1.cModuleVector_BeginFrame(t);
+                Module1.cModuleVector_BeginFrame(this.m_ModuleVector);
             }
         }
 
         public unsafe void PushMarkerData(float X, float Y, float Size, int Width, int Height)
         {
-            CameraLibrary.cModuleVector* t = this.m_ModuleVector;
-            if (t != null)
+            if (this.m_ModuleVector != null)
             {
-                Module1.cModuleVector_PushMarkerData(t, X, Y, Size, Width, Height);
+                Module1.cModuleVector_PushMarkerData(this.m_ModuleVector, X, Y, Size, Width, Height);
             }
         }
 
         public unsafe void Calculate()
         {
-            CameraLibrary.cModuleVector* t = this.m_ModuleVector;
-            if (t != null)
+            if (this.m_ModuleVector != null)
             {
-                Module1.cModuleVector_Calculate(t);
+                Module1.cModuleVector_Calculate(this.m_ModuleVector);
             }
         }
 

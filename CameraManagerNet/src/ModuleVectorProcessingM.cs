@@ -4,28 +4,27 @@ namespace CameraManagerNet
     {
         private unsafe CameraLibrary.cModuleVectorProcessing* m_ModuleVectorProcessing;
 
-        protected unsafe ModuleVectorProcessingM(CameraLibrary.cModuleVectorProcessing* A_0)
+        protected unsafe ModuleVectorProcessingM(CameraLibrary.cModuleVectorProcessing* module)
         {
-            this.m_ModuleVectorProcessing = null;
-            this.m_ModuleVectorProcessing = A_0;
+            this.m_ModuleVectorProcessing = module;
         }
 
         public static unsafe ModuleVectorProcessingM Create()
         {
-            CameraLibrary.cModuleVectorProcessing* t = Module1.cModuleVectorProcessing_Create();
-            if (t != null)
+            CameraLibrary.cModuleVectorProcessing* module = Module1.cModuleVectorProcessing_Create();
+            if (module != null)
             {
-                return new ModuleVectorProcessingM(t);
+                return new ModuleVectorProcessingM(module);
             }
             return null;
         }
 
         public unsafe VectorProcessingSettingsM Settings()
         {
-            CameraLibrary.cVectorProcessingSettings* t = Module1.cModuleVectorProcessing_Settings(this.m_ModuleVectorProcessing);
-            if (t != null)
+            CameraLibrary.cVectorProcessingSettings* settings = Module1.cModuleVectorProcessing_Settings(this.m_ModuleVectorProcessing);
+            if (settings != null)
             {
-                return new VectorProcessingSettingsM(t);
+                return new VectorProcessingSettingsM(settings);
             }
             return null;
         }
@@ -42,10 +41,9 @@ namespace CameraManagerNet
         /// </summary>
         public unsafe void PushData(ModuleVectorM VectorModule)
         {
-            CameraLibrary.cModuleVectorProcessing* t = this.m_ModuleVectorProcessing;
-            if (t != null)
+            if (this.m_ModuleVectorProcessing != null)
             {
-                Module1.cModuleVectorProcessing_PushData(t, VectorModule.m_ModuleVector);
+                Module1.cModuleVectorProcessing_PushData(this.m_ModuleVectorProcessing, VectorModule.m_ModuleVector);
             }
         }
 
@@ -54,10 +52,9 @@ namespace CameraManagerNet
         /// </summary>
         public unsafe int MarkerCount()
         {
-            CameraLibrary.cModuleVectorProcessing* t = this.m_ModuleVectorProcessing;
-            if (t != null)
+            if (this.m_ModuleVectorProcessing != null)
             {
-                return Module1.cModuleVectorProcessing_MarkerCount(t);
+                return Module1.cModuleVectorProcessing_MarkerCount(this.m_ModuleVectorProcessing);
             }
             return 0;
         }

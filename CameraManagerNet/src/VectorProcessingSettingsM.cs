@@ -9,10 +9,9 @@ namespace CameraManagerNet
         internal unsafe CameraLibrary.cVectorProcessingSettings* m_VectorProcessingSettings;
         private bool m_Owned;
 
-        internal unsafe VectorProcessingSettingsM(CameraLibrary.cVectorProcessingSettings* A_0)
+        internal unsafe VectorProcessingSettingsM(CameraLibrary.cVectorProcessingSettings* settings)
         {
-            this.m_VectorProcessingSettings = null;
-            this.m_VectorProcessingSettings = A_0;
+            this.m_VectorProcessingSettings = settings;
         }
 
         /// <summary>
@@ -76,7 +75,7 @@ namespace CameraManagerNet
         }
 
         [HandleProcessCorruptedStateExceptions]
-        protected virtual unsafe void Dispose(bool A_0)
+        protected virtual unsafe void Dispose(bool disposing)
         {
             if (this.m_Owned)
             {

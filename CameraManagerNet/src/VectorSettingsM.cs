@@ -13,7 +13,6 @@ namespace CameraManagerNet
 
         public unsafe VectorSettingsM(CameraLibrary.cVectorSettings* settings)
         {
-            this.m_VectorSettings = null;
             this.m_VectorSettings = settings;
         }
 
@@ -276,7 +275,7 @@ namespace CameraManagerNet
         /// <summary>
         /// Has no body, so Dispose releases nothing native.
         /// </summary>
-        protected virtual void Dispose(bool A_0)
+        protected virtual void Dispose(bool disposing)
         {
         }
 
