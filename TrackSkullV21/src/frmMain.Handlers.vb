@@ -95,7 +95,7 @@ Partial Public Class frmMain
 
             ' On disconnect toggleBOC8bit gets 1 for channel 9. The connect path below sends 0.
             If pEnable(9).Checked = True Then
-                servoController.toggleBOC8bit((CInt(pServo(9).Value)), 1)
+                servoController.toggleBOC8bit(CInt(pServo(9).Value), 1)
 
                 If servoController.selectedCard.StartsWith("DMX") Then
                     servoController.sendDMX()
@@ -104,7 +104,7 @@ Partial Public Class frmMain
 
             If servoController.selectedCard.Contains("BoC") Then
                 If pEnable(10).Checked = True Then
-                    servoController.toggleBattleSwitch_Off((CInt(pServo(10).Value)))
+                    servoController.toggleBattleSwitch_Off(CInt(pServo(10).Value))
                 End If
             End If
 
@@ -167,7 +167,7 @@ Partial Public Class frmMain
                 End If
 
                 If pEnable(9).Checked = True Then
-                    servoController.toggleBOC8bit((CInt(pServo(9).Value)), 0)
+                    servoController.toggleBOC8bit(CInt(pServo(9).Value), 0)
 
                     If servoController.selectedCard.StartsWith("DMX") Then
                         servoController.sendDMX()
@@ -176,13 +176,13 @@ Partial Public Class frmMain
 
                 If servoController.selectedCard.Contains("BoC") Then
                     If pEnable(10).Checked = True Then
-                        servoController.toggleBattleSwitch_On((CInt(pServo(10).Value)))
+                        servoController.toggleBattleSwitch_On(CInt(pServo(10).Value))
                     End If
                 End If
 
                 If servoController.selectedCard.Contains("BoC") Then
                     If pEnable(11).Checked = True Then
-                        servoController.setEyeBrightness((CInt(pServo(11).Value)), (CInt(pValue(0).Value)))
+                        servoController.setEyeBrightness(CInt(pServo(11).Value), CInt(pValue(0).Value))
                         lblBright.Text = pValue(0).Value
                     End If
                 End If
