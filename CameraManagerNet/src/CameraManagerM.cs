@@ -17,11 +17,6 @@ namespace CameraManagerNet
             Module1.CameraManager_X();
         }
 
-        private unsafe void FreeResourceHandle()
-        {
-            Module1.CameraManager_Shutdown(Module1.CameraManager_X());
-        }
-
         public unsafe bool WaitForInitializationM()
         {
             return Module1.CameraManager_WaitForInitialization(Module1.CameraManager_X());

@@ -24,10 +24,6 @@ namespace CameraManagerNet
             this.m_Owned = true;
         }
 
-        private void FreeResourceHandle()
-        {
-        }
-
         public unsafe int Arrangement
         {
             get
@@ -68,10 +64,6 @@ namespace CameraManagerNet
             {
                 *(bool*)((byte*)this.m_VectorProcessingSettings + 1) = value;
             }
-        }
-
-        private void FreeGCHandles()
-        {
         }
 
         [HandleProcessCorruptedStateExceptions]

@@ -16,10 +16,6 @@ namespace CameraManagerNet
             this.m_VectorSettings = settings;
         }
 
-        private void FreeResourceHandle()
-        {
-        }
-
         public unsafe bool Enabled
         {
             [return: MarshalAs(UnmanagedType.U1)]
